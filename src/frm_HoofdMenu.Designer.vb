@@ -1237,7 +1237,7 @@ Partial Class frm_HoofdMenu
         KeyPreview = True
         MainMenuStrip = mnu_HoofdMenu
         Name = "frm_HoofdMenu"
-        StartPosition = FormStartPosition.CenterScreen
+        StartPosition = FormStartPosition.Manual
         Text = "LogiSal"
         mnu_HoofdMenu.ResumeLayout(False)
         mnu_HoofdMenu.PerformLayout()

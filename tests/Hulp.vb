@@ -92,6 +92,11 @@ Public Module Hulp
         Return If(File.Exists(log), File.ReadAllLines(log), New String() {})
     End Function
 
+    ' Clicks the menu's item or button of that name.
+    Public Sub Klik(menu As frm_HoofdMenu, naam As String)
+        menu.GetType().GetProperty(naam, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(menu).PerformClick()
+    End Sub
+
     Public Function OpenMenu() As frm_HoofdMenu
         Dim menu As New frm_HoofdMenu
         menu.Show()
@@ -125,7 +130,7 @@ Public Module Hulp
         klok = New Timer With {.Interval = 50}
         klok.Start()
         Dim menu As New frm_HoofdMenu
-        If args.Length > 1 Then AddHandler menu.Shown, Sub() menu.MainMenuStrip.Items.Find(args(1), True)(0).PerformClick()
+        If args.Length > 1 Then AddHandler menu.Shown, Sub() Klik(menu, args(1))
         Application.Run(menu)
     End Sub
 

@@ -3,10 +3,6 @@ Imports LogiSal.GeneralFunctions
 
 Public Class MenuTests
 
-    Private Shared Sub Klik(menu As frm_HoofdMenu, naam As String)
-        menu.GetType().GetProperty(naam, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(menu).PerformClick()
-    End Sub
-
     <Theory>
     <InlineData("BetalenToolStripMenuItem", "betalen.exe|piet|0")>
     <InlineData("LoonaangifteToolStripMenuItem", "loonaangifte.exe|piet|0")>

@@ -66,7 +66,7 @@ Public Module Hulp
             ElseIf acties.ContainsKey(f.GetType()) Then
                 Dim actie = acties(f.GetType())
                 acties.Remove(f.GetType())
-                actie(f)
+                f.BeginInvoke(Sub() actie(f))
             End If
         Next
     End Sub

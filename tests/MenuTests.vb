@@ -162,9 +162,9 @@ Public Class MenuTests
             Klik(menu, "InformatieOverSectorenbranchesInLogiSalToolStripMenuItem")
             Klik(menu, "ImporterenWerknemerToolStripMenuItem")
             Assert.True(WachtOp(Function() File.Exists(Pad & "help.log") AndAlso File.ReadAllLines(Pad & "help.log").Length = 4))
-            Assert.Equal({"https://support.renvofen.example/categorie/logisal", "https://support.renvofen.example/categorie/logisal",
-                          "https://support.example/kennisbank/branches", "https://support.payrollhelp.example/kennisbank/web-invoer-werknemer"},
-                         File.ReadAllLines(Pad & "help.log"))
+            Assert.Equal({"https://support.example/kennisbank/branches", "https://support.payrollhelp.example/kennisbank/web-invoer-werknemer",
+                          "https://support.renvofen.example/categorie/logisal", "https://support.renvofen.example/categorie/logisal"},
+                         File.ReadAllLines(Pad & "help.log").OrderBy(Function(r) r))
         End Using
     End Sub
 

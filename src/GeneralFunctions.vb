@@ -96,7 +96,14 @@ Namespace Global.LogiSal
             Return Debugger.IsAttached
         End Function
 
+        ''' <summary>
+        ''' Sluit eerst de open schermen, zodat hun FormClosed loopt (Mono's Application.Exit doet
+        ''' dat niet), en beëindigt dan de applicatie.
+        ''' </summary>
         Public Sub QuitApplication()
+            For Each scherm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                scherm.Close()
+            Next
             Application.Exit()
         End Sub
 

@@ -130,7 +130,7 @@ Public Module Hulp
         klok = New Timer With {.Interval = 50}
         klok.Start()
         Dim menu As New frm_HoofdMenu
-        If args.Length > 1 Then AddHandler menu.Shown, Sub() Klik(menu, args(1))
+        If args.Length > 1 Then AddHandler menu.Shown, Sub() If args(1) = "Close" Then menu.Close() Else Klik(menu, args(1))
         Application.Run(menu)
     End Sub
 

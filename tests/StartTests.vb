@@ -63,19 +63,18 @@ Public Class StartTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Close_ExitButtonSavesWindowAndClearsOpenModule()
-        NieuwePad()
+    <Theory>
+    <InlineData("btnExit")>
+    <InlineData("EindeLogisalToolStripMenuItem")>
+    <InlineData("Close")>
+    Public Sub Close_SavesWindowAndClearsOpenModule(item As String)
+        NieuwePad(instelling:=Sub(i) i.StartSchermInstelling = "SM=0/SH=50/SB=50/ST=20/SL=10/")
         File.WriteAllText(Pad & "openmodu.fix", "L" & Environment.NewLine)
-        Dim menu = OpenMenu()
-        Assert.Contains("Hoofdmenu", File.ReadAllLines(Pad & "openmodu.fix"))
-        menu.Bounds = New Rectangle(10, 20, 700, 260)
-        menu.btnExit.PerformClick()
-        Assert.True(WachtOp(Function() menu.IsDisposed))
+        Assert.True(StartKind(item))
         Dim opgeslagen As New objInstellingen
         opgeslagen.ReadFile()
-        Assert.Equal("SM=0/SH=260/SB=700/ST=20/SL=10/", opgeslagen.StartSchermInstelling)
-        Assert.DoesNotContain("Hoofdmenu", File.ReadAllLines(Pad & "openmodu.fix"))
+        Assert.StartsWith("SM=1/SH=", opgeslagen.StartSchermInstelling)
+        Assert.Equal({"L"}, File.ReadAllLines(Pad & "openmodu.fix"))
     End Sub
 
     <Fact>

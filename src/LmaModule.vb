@@ -120,7 +120,7 @@ Public Module LmaModule
             ErModule = "LogisalModule - LmaModule - PostAndGetResponse"
             ErPres()
         End Try
-        Return Nothing
+        Return New LmaResponse
     End Function
 
     Private Function GetPopulatedC1PrintDocument(salarisSpecificatie As objSalarisSpecificatie) As C1.C1Preview.C1PrintDocument

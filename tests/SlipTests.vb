@@ -66,6 +66,25 @@ Public Class SlipTests
     End Sub
 
     <Fact>
+    Public Sub EmployeeKies_UnreachablePortalIsReportedAndShownAsFailed()
+        NieuwePad()
+        instellingen.werkGeverLaatstGeopend = "12"
+        File.WriteAllText(Pad & "slips12.fix", JsonConvert.SerializeObject({Slip("Jan", "jan@bol.example", "1")}))
+        Process.Start("kill", File.ReadAllText(Path.Combine(Root, ".run", "server", "server.pid")).Trim()).WaitForExit()
+        Try
+            Dim form As New frm_01EmployeeKies
+            form.Show()
+            form.lstSlips.SetItemChecked(0, True)
+            form.btnUploaden.PerformClick()
+            Assert.True(Bevat("Module: LogisalModule - LmaModule - PostAndGetResponse"))
+            Assert.Equal({"11  Jan Jansen: NIET verstuurd"}, form.lstResultaat.Items.Cast(Of String))
+            form.Close()
+        Finally
+            Process.Start("bash", Path.Combine(Root, "stubs", "UpdateServer", "start.sh")).WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EmployerKies_ChosenEmployerBecomesLastOpenedAndIsSaved()
         NieuwePad()
         File.WriteAllLines(Pad & "wgdex.fix", {"1;Bakkerij De Bol", "2;Slagerij Vink"})

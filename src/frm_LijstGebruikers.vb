@@ -37,6 +37,12 @@ Public Class frm_LijstGebruikers
         txtRechten.Text = g.rechten
     End Sub
 
+    Private Function GebruikerGekozen() As Boolean
+        If lstGebruikers.SelectedIndex >= 0 Then Return True
+        MessageBox.Show("Kies eerst een gebruiker.", "LogiSal", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Return False
+    End Function
+
     Private Sub Bewaar()
         objGebruiker.SchrijfGebruikers(gebruikers)
         VulLijst()
@@ -65,10 +71,7 @@ Public Class frm_LijstGebruikers
     Private Sub btnWijzigen_Click(sender As Object, e As EventArgs) Handles btnWijzigen.Click
         Try
             Fase = 3
-            If lstGebruikers.SelectedIndex < 0 Then
-                MessageBox.Show("Kies eerst een gebruiker.", "LogiSal", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Exit Sub
-            End If
+            If Not GebruikerGekozen() Then Exit Sub
             Dim g = gebruikers(lstGebruikers.SelectedIndex)
             g.volledigeNaam = txtNaam.Text.Trim()
             g.wachtwoord = txtWachtwoord.Text
@@ -83,10 +86,7 @@ Public Class frm_LijstGebruikers
     Private Sub btnVerwijderen_Click(sender As Object, e As EventArgs) Handles btnVerwijderen.Click
         Try
             Fase = 4
-            If lstGebruikers.SelectedIndex < 0 Then
-                MessageBox.Show("Kies eerst een gebruiker.", "LogiSal", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Exit Sub
-            End If
+            If Not GebruikerGekozen() Then Exit Sub
             gebruikers.RemoveAt(lstGebruikers.SelectedIndex)
             Bewaar()
         Catch ex As Exception

@@ -20,7 +20,7 @@ cp "$root"/stubs/UpdateServer/files/* files/
 dotnet build "$root/stubs/Module/Module.vbproj" -nologo -v q -o "$root/stubs/Module/bin/out" >/dev/null
 cp "$root/stubs/Module/bin/out/module.exe" files/silentupdate.exe
 dotnet build "$root/stubs/UpdateServer/UpdateServer.vbproj" -nologo -v q -o "$run/bin" >/dev/null
-[ -f server.pid ] && kill "$(cat server.pid)" 2>/dev/null || true
+pkill -f "bin/UpdateServer.dll" 2>/dev/null && sleep 1 || true
 nohup dotnet bin/UpdateServer.dll "$run/files" "$run/server.pfx" > server.log 2>&1 &
 echo $! > server.pid
 for i in $(seq 1 30); do

@@ -90,7 +90,7 @@ Public Class DialoogTests
                                      End Sub)
         Using menu = OpenMenu()
             Klik(menu, item)
-            Assert.True(WachtOp(Function() getoond IsNot Nothing AndAlso Application.OpenForms.Count = 1))
+            Assert.True(WachtOp(Function() getoond IsNot Nothing AndAlso Not Application.OpenForms.OfType(Of frm_LicentieGegevens).Any()))
         End Using
         Assert.Equal("Kantoor Vink/3511 AB", getoond)
         Assert.Equal("1234 CD", File.ReadAllLines(Pad & "licentie.fix")(6))

@@ -128,8 +128,7 @@ Public Class MenuTests
         Using menu = OpenMenu()
             Klik(menu, item)
             Assert.True(Bevat(melding))
-            Assert.Empty(menu.OwnedForms)
-            Assert.Equal(1, Application.OpenForms.Count)
+            Assert.Equal({menu}, Application.OpenForms.Cast(Of Form))
             Pause(1)
             Assert.Empty(Modules())
         End Using

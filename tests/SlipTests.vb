@@ -44,24 +44,27 @@ Public Class SlipTests
         instellingen.werkGeverLaatstGeopend = "12"
         File.WriteAllText(Pad & "slips12.fix", JsonConvert.SerializeObject({Slip("Jan", "jan@bol.example", "1"), Slip("Piet", "piet@bol.example", "2"), Slip("Kees", "", "3")}))
         instellingen.listOpenModules.Add("PrintenSlips")
-        Dim form As New frm_01EmployeeKies
-        form.Show()
-        Assert.Equal({"11  Jan Jansen", "11  Piet Jansen", "11  Kees Jansen"}, form.lstSlips.Items.Cast(Of String))
-        form.btnUploaden.PerformClick()
-        Assert.Equal({"LogiSal|Kies eerst een of meer slips."}, Berichten)
-        form.lstSlips.SetItemChecked(0, True)
-        form.lstSlips.SetItemChecked(2, True)
-        form.btnUploaden.PerformClick()
-        Assert.Equal({"11  Jan Jansen: verstuurd", "11  Kees Jansen: NIET verstuurd"}, form.lstResultaat.Items.Cast(Of String))
-        Dim naam As String = "812345678L01" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("123456781")) & "2026111"
-        Dim essdata = JsonConvert.DeserializeObject(Of Lma)(File.ReadAllText(Path.Combine(Uploads, naam & ".json")))
-        Assert.Equal("jan@bol.example", essdata.EmpEmail)
-        Assert.Equal(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("123456781")), essdata.EmpHashedBsnNr)
-        Dim tekst = Process.Start(New ProcessStartInfo("pdftotext", """" & Path.Combine(Uploads, naam & ".pdf") & """ -") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
-        Assert.Contains("Werknemer: Jan Jansen", tekst)
-        Assert.Contains("Bakkerij De Bol", tekst)
-        form.Close()
+        Using form As New frm_01EmployeeKies
+            form.Show()
+            Assert.Equal({"11  Jan Jansen", "11  Piet Jansen", "11  Kees Jansen"}, form.lstSlips.Items.Cast(Of String))
+            form.btnUploaden.PerformClick()
+            Assert.Equal({"LogiSal|Kies eerst een of meer slips."}, Berichten)
+            Berichten.Clear()
+            form.lstSlips.SetItemChecked(0, True)
+            form.lstSlips.SetItemChecked(2, True)
+            form.btnUploaden.PerformClick()
+            Assert.Empty(Berichten)
+            Assert.Equal({"11  Jan Jansen: verstuurd", "11  Kees Jansen: NIET verstuurd"}, form.lstResultaat.Items.Cast(Of String))
+            Dim naam As String = "812345678L01" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("123456781")) & "2026111"
+            Dim essdata = JsonConvert.DeserializeObject(Of Lma)(File.ReadAllText(Path.Combine(Uploads, naam & ".json")))
+            Assert.Equal("jan@bol.example", essdata.EmpEmail)
+            Assert.Equal(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("123456781")), essdata.EmpHashedBsnNr)
+            Dim tekst = Process.Start(New ProcessStartInfo("pdftotext", """" & Path.Combine(Uploads, naam & ".pdf") & """ -") With {
+                .UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+            Assert.Contains("Werknemer: Jan Jansen", tekst)
+            Assert.Contains("Bakkerij De Bol", tekst)
+            form.Close()
+        End Using
         Assert.DoesNotContain("PrintenSlips", instellingen.listOpenModules)
     End Sub
 
@@ -72,13 +75,13 @@ Public Class SlipTests
         File.WriteAllText(Pad & "slips12.fix", JsonConvert.SerializeObject({Slip("Jan", "jan@bol.example", "1")}))
         Process.Start("kill", File.ReadAllText(Path.Combine(Root, ".run", "server", "server.pid")).Trim()).WaitForExit()
         Try
-            Dim form As New frm_01EmployeeKies
-            form.Show()
-            form.lstSlips.SetItemChecked(0, True)
-            form.btnUploaden.PerformClick()
-            Assert.True(Bevat("Module: LogisalModule - LmaModule - PostAndGetResponse"))
-            Assert.Equal({"11  Jan Jansen: NIET verstuurd"}, form.lstResultaat.Items.Cast(Of String))
-            form.Close()
+            Using form As New frm_01EmployeeKies
+                form.Show()
+                form.lstSlips.SetItemChecked(0, True)
+                form.btnUploaden.PerformClick()
+                Assert.True(Bevat("Module: LogisalModule - LmaModule - PostAndGetResponse"))
+                Assert.Equal({"11  Jan Jansen: NIET verstuurd"}, form.lstResultaat.Items.Cast(Of String))
+            End Using
         Finally
             Process.Start("bash", Path.Combine(Root, "stubs", "UpdateServer", "start.sh")).WaitForExit()
         End Try

@@ -8,7 +8,7 @@ run="$root/.run/server"
 mkdir -p "$run/files"
 cd "$run"
 if [ ! -f server.pfx ]; then
-    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=RalleLio stand-in CA" -keyout ca.key -out ca.crt 2>/dev/null
+    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=RalleLio stand-in CA $(date +%s%N)" -keyout ca.key -out ca.crt 2>/dev/null
     openssl req -newkey rsa:2048 -nodes -subj "/CN=updates.vendorsite.example" -keyout server.key -out server.csr 2>/dev/null
     echo "subjectAltName=DNS:updates.vendorsite.example,DNS:upload.example" > san.ext
     openssl x509 -req -in server.csr -CA ca.crt -CAkey ca.key -CAcreateserial -days 3650 -extfile san.ext -out server.crt 2>/dev/null

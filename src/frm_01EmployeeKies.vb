@@ -45,6 +45,10 @@ Public Class frm_01EmployeeKies
         End Try
     End Sub
 
+    Private Sub btnSluiten_Click(sender As Object, e As EventArgs) Handles btnSluiten.Click
+        Close()
+    End Sub
+
     Private Sub frm_01EmployeeKies_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         instellingen.listOpenModules.Remove("PrintenSlips")
     End Sub

@@ -27,4 +27,8 @@ Public Class frm_01EmployerKies
         End Try
     End Sub
 
+    Private Sub btnAnnuleren_Click(sender As Object, e As EventArgs) Handles btnAnnuleren.Click
+        Close()
+    End Sub
+
 End Class

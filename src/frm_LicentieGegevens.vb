@@ -31,11 +31,18 @@ Public Class frm_LicentieGegevens
             ErBnaam = Pad & "licentie.fix"
             File.WriteAllLines(ErBnaam, velden.Select(Function(v) v.Text.Trim()))
             LeesLicentieGegevens()
+            ErBnaam = Pad & "instellingen.fix"
+            instellingen.naamKantoor = LicGeg(1)
+            instellingen.WriteFile(gebruiker)
             Close()
         Catch ex As Exception
             ErModule = "LS_LogiSalStart - frm_LicentieGegevens - btnOpslaan_Click"
             ErPres()
         End Try
+    End Sub
+
+    Private Sub btnSluiten_Click(sender As Object, e As EventArgs) Handles btnSluiten.Click
+        Close()
     End Sub
 
 End Class

@@ -85,16 +85,25 @@ Public Class DialoogTests
         Dim getoond As String = Nothing
         Bij(Of frm_LicentieGegevens)(Sub(f)
                                          getoond = f.velden(0).Text & "/" & f.velden(6).Text
+                                         f.velden(0).Text = "Kantoor Vink & Zn"
                                          f.velden(6).Text = "1234 CD"
                                          f.btnOpslaan.PerformClick()
                                      End Sub)
         Using menu = OpenMenu()
             Klik(menu, item)
             Assert.True(WachtOp(Function() getoond IsNot Nothing AndAlso Not Application.OpenForms.OfType(Of frm_LicentieGegevens).Any()))
+            Dim gesloten As frm_LicentieGegevens = Nothing
+            Bij(Of frm_LicentieGegevens)(Sub(f)
+                                             gesloten = f
+                                             f.btnSluiten.PerformClick()
+                                         End Sub)
+            Klik(menu, item)
+            Assert.True(WachtOp(Function() gesloten IsNot Nothing AndAlso Not Application.OpenForms.OfType(Of frm_LicentieGegevens).Any()))
         End Using
         Assert.Equal("Kantoor Vink/3511 AB", getoond)
         Assert.Equal("1234 CD", File.ReadAllLines(Pad & "licentie.fix")(6))
         Assert.Equal("1234 CD", LicGeg(7))
+        Assert.Equal("Kantoor Vink & Zn", Opgeslagen().naamKantoor)
     End Sub
 
     <Fact>

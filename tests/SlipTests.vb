@@ -63,7 +63,8 @@ Public Class SlipTests
                 .UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
             Assert.Contains("Werknemer: Jan Jansen", tekst)
             Assert.Contains("Bakkerij De Bol", tekst)
-            form.Close()
+            form.btnSluiten.PerformClick()
+            Assert.True(form.IsDisposed)
         End Using
         Assert.DoesNotContain("PrintenSlips", instellingen.listOpenModules)
     End Sub
@@ -100,6 +101,10 @@ Public Class SlipTests
         form.lstWerkgevers.SelectedIndex = 1
         form.btnOK.PerformClick()
         Assert.True(form.IsDisposed)
+        Dim geannuleerd As New frm_01EmployerKies
+        geannuleerd.Show()
+        geannuleerd.btnAnnuleren.PerformClick()
+        Assert.True(geannuleerd.IsDisposed)
         Dim opgeslagen As New objInstellingen
         opgeslagen.ReadFile()
         Assert.Equal("2", opgeslagen.werkGeverLaatstGeopend)

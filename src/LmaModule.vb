@@ -56,8 +56,6 @@ Public Module LmaModule
             response = PostAndGetResponse(formContent)
             If response Is Nothing Then
                 response = New LmaResponse
-                response.IsSuccess = True
-            Else
                 response.IsSuccess = False
             End If
         End Using
@@ -120,7 +118,7 @@ Public Module LmaModule
             ErModule = "LogisalModule - LmaModule - PostAndGetResponse"
             ErPres()
         End Try
-        Return New LmaResponse
+        Return Nothing
     End Function
 
     Private Function GetPopulatedC1PrintDocument(salarisSpecificatie As objSalarisSpecificatie) As C1.C1Preview.C1PrintDocument
@@ -152,8 +150,11 @@ Public Module LmaModule
 
     Private Function GetUserPwdHttpContent() As StringContent
         Dim userPwd As New Dictionary(Of String, String)
-        userPwd.Add("username", "service-user@mail.example")
-        userPwd.Add("Password", "<password>")
+        ' The service account is read from lma.fix beside the program: line 1 the user name, line 2
+        ' the password.
+        Dim account() As String = File.ReadAllLines(Pad & "lma.fix")
+        userPwd.Add("username", account(0))
+        userPwd.Add("Password", account(1))
         Dim authenticationJson As String = JsonConvert.SerializeObject(userPwd, Formatting.Indented)
         Return New StringContent(authenticationJson, Encoding.UTF8, "application/json")
     End Function

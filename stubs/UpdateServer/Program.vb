@@ -1,8 +1,8 @@
 ' Stand-in for the vendor's update server and the employee portal's upload server, which cannot be
 ' reached from here. Kestrel serves HTTPS on 127.0.0.1:443: GET serves the files of the folder
 ' given as first argument, and POST /api/file/UploadFile stores the "essdata" and "file" parts of
-' a slip in its uploads folder. A record without an e-mail address or without a file is rejected
-' with an LmaResponse naming it; an accepted one gets an empty body.
+' a slip in its uploads folder. Each upload is answered with an LmaResponse naming the record:
+' IsSuccess is false for a record without an e-mail address or without a file, true once stored.
 Imports System.IO
 Imports System.Net
 Imports System.Text.Json
@@ -31,11 +31,11 @@ Module Program
         Dim bestand = form.Files.GetFile("file")
         Dim record = JsonDocument.Parse(If(essdata = "", "{}", essdata)).RootElement
         Dim email As JsonElement
+        Dim antwoord As New Dictionary(Of String, Object) From {{"IsSuccess", False}}
+        For Each veld In record.EnumerateObject()
+            antwoord(veld.Name) = New List(Of String) From {veld.Value.ToString()}
+        Next
         If bestand Is Nothing OrElse Not record.TryGetProperty("EmpEmail", email) OrElse email.ToString().Trim() = "" Then
-            Dim antwoord As New Dictionary(Of String, Object) From {{"IsSuccess", False}}
-            For Each veld In record.EnumerateObject()
-                antwoord(veld.Name) = New List(Of String) From {veld.Value.ToString()}
-            Next
             Await context.Response.WriteAsJsonAsync(antwoord)
             Return
         End If
@@ -46,6 +46,8 @@ Module Program
             Await bestand.CopyToAsync(uit)
         End Using
         File.WriteAllText(Path.Combine(uploads, Path.ChangeExtension(naam, ".json")), essdata)
+        antwoord("IsSuccess") = True
+        Await context.Response.WriteAsJsonAsync(antwoord)
     End Function
 
 End Module

@@ -142,11 +142,8 @@ Partial Public Class frm_HoofdMenu
             End If
             Fase = 830
             If CheckModuleAlInGebruik("UPA") Then
-                ' Only OK ends the handler. Cancel carries on and starts UPA even though an
-                ' instance is already open.
-                If MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                    Return
-                End If
+                MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Return
             End If
             Fase = 840
             Call DownloadNieuwsteVersieBerichtenverkeer("UPA")
@@ -174,9 +171,8 @@ Partial Public Class frm_HoofdMenu
             End If
             Fase = 800
             If CheckModuleAlInGebruik("UPA") Then
-                If MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                    Return
-                End If
+                MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Return
             End If
             Fase = 810
             Call DownloadNieuwsteVersieBerichtenverkeer("UPA")
@@ -203,9 +199,8 @@ Partial Public Class frm_HoofdMenu
             End If
             Fase = 830
             If CheckModuleAlInGebruik("UPA") Then
-                If MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                    Return
-                End If
+                MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Return
             End If
             Fase = 840
             Call DownloadNieuwsteVersieBerichtenverkeer("UPA")
@@ -229,9 +224,8 @@ Partial Public Class frm_HoofdMenu
             ' Here the running-instance check comes before the settings are read, the reverse of
             ' the other UPA items.
             If CheckModuleAlInGebruik("UPA") Then
-                If MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                    Return
-                End If
+                MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Return
             End If
             Fase = 803
             If instellingen.multiUser = "199959" Then
@@ -263,9 +257,8 @@ Partial Public Class frm_HoofdMenu
             ' Same order as the PGB item: the instance check comes first, then the settings are
             ' read.
             If CheckModuleAlInGebruik("UPA") Then
-                If MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                    Return
-                End If
+                MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Return
             End If
             Fase = 803
             If instellingen.multiUser = "199959" Then
@@ -298,9 +291,8 @@ Partial Public Class frm_HoofdMenu
             End If
             Fase = 830
             If CheckModuleAlInGebruik("UPA") Then
-                If MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                    Return
-                End If
+                MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Return
             End If
             Fase = 840
             Call DownloadNieuwsteVersieBerichtenverkeer("UPA")
@@ -360,9 +352,8 @@ Partial Public Class frm_HoofdMenu
             End If
             Fase = 830
             If CheckModuleAlInGebruik("UPA") Then
-                If MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                    Return
-                End If
+                MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Return
             End If
             Fase = 840
             Call DownloadNieuwsteVersieBerichtenverkeer("UPA")
@@ -378,21 +369,18 @@ Partial Public Class frm_HoofdMenu
     End Sub
 
     Private Sub TsmUpaVoorPMT_Click(sender As System.Object, e As System.EventArgs) Handles tsmUpaVoorPMT.Click
-        ' These steps run outside the Try, so an exception from reading settings or from the
-        ' in-use check is not passed to ErPres.
-        If instellingen.multiUser = "199959" Then
-            gebruiker.ReadFile(instellingen, gebruiker.loginNaam)
-        Else
-            instellingen.ReadFile()
-        End If
+        Try
+            If instellingen.multiUser = "199959" Then
+                gebruiker.ReadFile(instellingen, gebruiker.loginNaam)
+            Else
+                instellingen.ReadFile()
+            End If
 
-        If CheckModuleAlInGebruik("UPA") Then
-            If MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
+            If CheckModuleAlInGebruik("UPA") Then
+                MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
                 Return
             End If
-        End If
 
-        Try
             DownloadNieuwsteVersieBerichtenverkeer("UPA")
             instellingen.keuzeMenu = "87"
             instellingen.WriteFile(gebruiker)
@@ -414,9 +402,8 @@ Partial Public Class frm_HoofdMenu
             End If
             Fase = 830
             If CheckModuleAlInGebruik("UPA") Then
-                If MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
-                    Return
-                End If
+                MessageBox.Show("LogiSal UPA staat al open. Klik op OK en activeer UPA in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+                Return
             End If
             Fase = 840
             Call DownloadNieuwsteVersieBerichtenverkeer("UPA")

@@ -78,14 +78,14 @@ Partial Public Class frm_HoofdMenu
             Fase = 897
             ' The warning is skipped when multiUser has the value 199959. Both sides are evaluated
             ' because And does not short-circuit.
-            If st(0) IsNot Nothing And instellingen.multiUser <> "199959" Then
+            If st(2) IsNot Nothing And instellingen.multiUser <> "199959" Then
                 If MessageBox.Show("Er staat volgens een controle (nog) programma-modules open." & Environment.NewLine &
                       "U start mogelijk voor de tweede keer LogiSal. Controleer dit " & Environment.NewLine & "in uw taakbalk. " &
                       Environment.NewLine & "Ga alleen door als u zeker weet dat er geen programma-onderdelen" &
                       Environment.NewLine & "van LogiSal in de taakbalk openstaan." & Environment.NewLine & "Wilt u doorgaan?", "LogiSal",
                       MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
 
-                    File.Create(Pad & "openmodu.fix")
+                    File.Create(Pad & "openmodu.fix").Close()
 
                 Else
                     QuitApplication()
@@ -97,10 +97,11 @@ Partial Public Class frm_HoofdMenu
             Oude = Pad
 
             Fase = 337
-            ' End stops the process at once, so FormClosed does not run and the open-module mark
-            ' is not cleared on this path.
+            ' End stops the process at once, so FormClosed does not run; the open-module mark is
+            ' cleared before it.
             If AP(33) <> ConvertToInt32(instellingen.boekJaar) Then
                 MessageBox.Show("Dit programma is voor " & instellingen.boekJaar & " (zie in balk boven) maar de bestanden zijn van " & AP(33).ToString() & "." & Environment.NewLine & "Het programma wordt beëindigd. Bel Renvofen voor hulp.", "LogiSal", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                SchrijfOpenModuleFix(False, "Hoofdmenu")
                 End
             End If
             Fase = 339

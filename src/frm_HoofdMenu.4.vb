@@ -183,6 +183,7 @@ Partial Public Class frm_HoofdMenu
                 returnTo.Left = newleft
             End If
             returnTo.ShowDialog()
+            returnTo.Dispose()
 
         Catch ex As Exception
             ErModule = "LS_LogiSalStart - frm_HoofdMenu - GebruikersToolStripMenuItem_Click"
@@ -407,6 +408,7 @@ Partial Public Class frm_HoofdMenu
                 returnTo.Left = newleft
             End If
             returnTo.ShowDialog()
+            returnTo.Dispose()
         Catch ex As Exception
             ErModule = "LS_LogiSalStart - frm_HoofdMenu - VersieEnInformatieToolStripMenuItem_Click"
             ErPres()
@@ -574,6 +576,7 @@ Partial Public Class frm_HoofdMenu
                 returnTo.Left = newleft
             End If
             returnTo.ShowDialog()
+            returnTo.Dispose()
         Catch ex As Exception
             ErModule = "LS_LogiSalStart - frm_HoofdMenu - GegevensLicentiehouderToolStripMenuItem_Click"
             ErPres()

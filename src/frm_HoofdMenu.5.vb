@@ -33,11 +33,8 @@ Partial Public Class frm_HoofdMenu
 
             Fase = 800
             If CheckModuleAlInGebruik("loonaangifte") = True Then
-                ' Only OK returns here. Cancel, or closing the box, falls through and runs the
-                ' download and launches a second instance of loonaangifte.exe.
-                If MessageBox.Show("LogiSal Loonaangifte staat al open. Klik op OK en activeer Loonaangifte in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = DialogResult.OK Then
-                    Exit Sub
-                End If
+                MessageBox.Show("LogiSal Loonaangifte staat al open. Klik op OK en activeer Loonaangifte in uw taakbalk.", "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+                Exit Sub
             End If
 
             Fase = 806

@@ -337,6 +337,7 @@ Partial Public Class frm_HoofdMenu
 			BringToFront()
 			TopMost = False
 		Catch ex As Exception
+			Enabled = True
 			ErModule = "LS_LogiSalStart - frm_HoofdMenu - ReorganiserenToolStripMenuItem_Click"
 			ErPres()
 		End Try

@@ -266,6 +266,7 @@ Partial Public Class frm_HoofdMenu
         Dim PO As New frm_PrinterInstellingen
         Try
             PO.ShowDialog()
+            PO.Dispose()
 
         Catch ex As Exception
             ErModule = "LS_LogiSalStart - frm_HoofdMenu - PrinterstandaardToolStripMenuItem_Click"
@@ -379,6 +380,7 @@ Partial Public Class frm_HoofdMenu
                 bk.Left = l
             End If
             bk.ShowDialog()
+            bk.Dispose()
             InstellenKnoppenHoofdmenu()
             ' The size saved before the dialog is restored after InstellenKnoppenHoofdmenu, so the
             ' form keeps its width and height whatever that call changes. RichtHetFormulierIn then

@@ -115,7 +115,7 @@ Partial Public Class frm_HoofdMenu
             End If
 
             Fase = 12
-            If mfvMain < TempNieuwVersieNr Then
+            If New Version(mfvMain) < New Version(TempNieuwVersieNr) Then
 
                 'downloaden van nwe naar RalleLio = de programmapad van de gebruiker
                 Fase = 15
@@ -147,6 +147,7 @@ Partial Public Class frm_HoofdMenu
                                     "Bestand: " & GedownloadedBestand & "." & Environment.NewLine & _
                                     "Fout: " & Err.Description & Environment.NewLine & _
                                     "U kunt wel doorwerken.")
+                    Exit Sub
                 End Try
 
                 Fase = 18
@@ -347,10 +348,9 @@ Partial Public Class frm_HoofdMenu
             '
             Fase = 800
             If LogiSalStartGeneral.CheckModuleAlInGebruik("loonaangifte") Then
-                If MessageBox.Show("LogiSal Loonaangifte staat al open. Klik op OK en activeer Loonaangifte in uw taakbalk.", _
-                                   "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
-                    Exit Sub
-                End If
+                MessageBox.Show("LogiSal Loonaangifte staat al open. Klik op OK en activeer Loonaangifte in uw taakbalk.", _
+                                   "Module dubbel", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
+                Exit Sub
             End If
             ' - - - - - - - - - -  - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - -
             Fase = 806

@@ -86,14 +86,15 @@ Public Class MenuTests
     End Sub
 
     <Theory>
-    <InlineData("LoonaangifteToolStripMenuItem", "loonaangifte", "LogiSal Loonaangifte staat al open.")>
-    <InlineData("btnLA", "loonaangifte", "LogiSal Loonaangifte staat al open.")>
-    <InlineData("tsmUpaVoorCentric", "UPA", "LogiSal UPA staat al open.")>
-    <InlineData("tsmUPAvoorPGB", "UPA", "LogiSal UPA staat al open.")>
-    Public Sub ModuleMarkedOpen_WarnsAndOkStops(item As String, open As String, melding As String)
+    <InlineData("LoonaangifteToolStripMenuItem", "loonaangifte", "LogiSal Loonaangifte staat al open.", DialogResult.Cancel)>
+    <InlineData("btnLA", "loonaangifte", "LogiSal Loonaangifte staat al open.", DialogResult.OK)>
+    <InlineData("tsmUpaVoorCentric", "UPA", "LogiSal UPA staat al open.", DialogResult.OK)>
+    <InlineData("tsmUpaVoorTkp", "UPA", "LogiSal UPA staat al open.", DialogResult.Cancel)>
+    Public Sub ModuleMarkedOpen_WarnsAndStartsNothing(item As String, open As String, melding As String, antwoord As DialogResult)
         NieuwePad("piet")
-        File.WriteAllLines(Pad & "openmodu.fix", {"L", open})
         Using menu = OpenMenu()
+            File.WriteAllLines(Pad & "openmodu.fix", {"L", open})
+            Antwoorden.Enqueue(antwoord)
             Klik(menu, item)
             Assert.True(Bevat(melding))
             Pause(1.5)
@@ -102,14 +103,13 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub ModuleMarkedOpen_CancelStartsItAnyway()
+    Public Sub Reorganiseren_MissingProgramIsReportedAndMenuUsableAgain()
         NieuwePad("piet")
-        File.WriteAllLines(Pad & "openmodu.fix", {"L", "UPA"})
-        Antwoorden.Enqueue(DialogResult.Cancel)
+        File.Delete(Pad & "instell.exe")
         Using menu = OpenMenu()
-            Klik(menu, "tsmUpaVoorTkp")
-            Assert.True(WachtOp(Function() Modules().Length > 0))
-            Assert.Equal("upa.exe|piet|83", Modules()(0))
+            Klik(menu, "ReorganiserenToolStripMenuItem")
+            Assert.True(Bevat("Module: LS_LogiSalStart - frm_HoofdMenu - ReorganiserenToolStripMenuItem_Click"))
+            Assert.True(menu.Enabled)
         End Using
     End Sub
 

@@ -44,6 +44,21 @@ Public Class StartTests
         File.WriteAllLines(Pad & "algperc.fix", Enumerable.Repeat("0", 32).Concat({"2025"}))
         Assert.True(StartKind())
         Assert.Contains("Dit programma is voor 2026 (zie in balk boven) maar de bestanden zijn van 2025.", KindBerichten())
+        Assert.Equal({"L"}, File.ReadAllLines(Pad & "openmodu.fix"))
+    End Sub
+
+    <Fact>
+    Public Sub Start_ModulesStillMarkedOpenWarnsAndYesClearsTheMarks()
+        NieuwePad("piet")
+        File.WriteAllLines(Pad & "openmodu.fix", {"L", "loonaangifte"})
+        Antwoorden.Enqueue(DialogResult.Yes)
+        Using menu = OpenMenu()
+            Assert.True(Bevat("U start mogelijk voor de tweede keer LogiSal."))
+            Berichten.Clear()
+            menu.LoonaangifteToolStripMenuItem.PerformClick()
+            Assert.True(WachtOp(Function() Modules().Length > 0))
+            Assert.Empty(Berichten)
+        End Using
     End Sub
 
     <Fact>

@@ -87,11 +87,16 @@ Public Class UpdateTests
 
     <Theory>
     <InlineData("2026.2.0.0", "LogiSal Update|LOONAANGIFTE.EXE bijgewerkt naar nieuwste versie", True)>
+    <InlineData("2026.10.0.0", "LogiSal Update|LOONAANGIFTE.EXE bijgewerkt naar nieuwste versie", True, "2026.9.0.0")>
     <InlineData("2026.1.0.0", Nothing, False)>
     <InlineData("2025.9.0.0", "|Jaar van nieuwe versie is niet gelijk aan ditjaar van LogiSal. LA.", False)>
     <InlineData(Nothing, "|Downloaden LA  is NIET gelukt.", False)>
-    Public Sub MessagingModule_ReplacedWhenNewerThenStarted(versie As String, melding As String, vervangen As Boolean)
+    Public Sub MessagingModule_ReplacedWhenNewerThenStarted(versie As String, melding As String, vervangen As Boolean, Optional geinstalleerd As String = "2026.1.0.0")
         NieuwePad("piet")
+        ' The installed module's version resource gets the version geinstalleerd (same length).
+        Dim latijn = Text.Encoding.GetEncoding(28591)
+        Dim bron As Func(Of String, String) = Function(v) latijn.GetString(Text.Encoding.Unicode.GetBytes(v))
+        File.WriteAllBytes(Pad & "loonaangifte.exe", latijn.GetBytes(latijn.GetString(File.ReadAllBytes(Pad & "loonaangifte.exe")).Replace(bron("2026.1.0.0"), bron(geinstalleerd))))
         Dim nieuw As Byte() = File.ReadAllBytes(Pad & "loonaangifte.exe").Concat(Text.Encoding.ASCII.GetBytes("nieuwe versie")).ToArray()
         File.WriteAllBytes(Path.Combine(Served, "la2026.nwe"), nieuw)
         OpServer("la2026.txt", versie)
@@ -103,6 +108,18 @@ Public Class UpdateTests
             Assert.Equal(vervangen, File.ReadAllBytes(Pad & "loonaangifte.exe").SequenceEqual(nieuw))
             Assert.False(File.Exists(Pad & "la2026.nwe"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub MessagingModule_InUseIsNotReportedAsUpdated()
+        NieuwePad("piet")
+        File.WriteAllBytes(Path.Combine(Served, "la2026.nwe"), {1, 2, 3})
+        OpServer("la2026.txt", "2026.2.0.0")
+        Using menu = OpenMenu(), inGebruik = File.Open(Pad & "loonaangifte.exe", FileMode.Open, FileAccess.Read, FileShare.None)
+            menu.LoonaangifteToolStripMenuItem.PerformClick()
+        End Using
+        Assert.True(Bevat("Bijgewerkt LOONAANGIFTE.EXE naar nieuwste versie is NIET gelukt."))
+        Assert.False(Bevat("bijgewerkt naar nieuwste versie"))
     End Sub
 
 End Class

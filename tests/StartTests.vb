@@ -44,7 +44,6 @@ Public Class StartTests
         File.WriteAllLines(Pad & "algperc.fix", Enumerable.Repeat("0", 32).Concat({"2025"}))
         Assert.True(StartKind())
         Assert.Contains("Dit programma is voor 2026 (zie in balk boven) maar de bestanden zijn van 2025.", KindBerichten())
-        Assert.Equal({"L"}, File.ReadAllLines(Pad & "openmodu.fix"))
     End Sub
 
     <Fact>

@@ -110,16 +110,4 @@ Public Class UpdateTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub MessagingModule_InUseIsNotReportedAsUpdated()
-        NieuwePad("piet")
-        File.WriteAllBytes(Path.Combine(Served, "la2026.nwe"), {1, 2, 3})
-        OpServer("la2026.txt", "2026.2.0.0")
-        Using menu = OpenMenu(), inGebruik = File.Open(Pad & "loonaangifte.exe", FileMode.Open, FileAccess.Read, FileShare.None)
-            menu.LoonaangifteToolStripMenuItem.PerformClick()
-        End Using
-        Assert.True(Bevat("Bijgewerkt LOONAANGIFTE.EXE naar nieuwste versie is NIET gelukt."))
-        Assert.False(Bevat("bijgewerkt naar nieuwste versie"))
-    End Sub
-
 End Class

@@ -110,12 +110,14 @@ Public Module Hulp
 
     ''' <summary>
     ''' Starts this assembly as the menu in a child process on Pad (the code ends the process on
-    ''' some paths), clicking menu item klik once it is shown, and waits for it to end. Its message
-    ''' boxes are answered OK and written to berichten.log.
+    ''' some paths), clicking menu item klik once it is shown, and waits a minute for it to end, else
+    ''' kills it. Its message boxes are answered OK and written to berichten.log.
     ''' </summary>
     Public Function StartKind(Optional klik As String = "") As Boolean
         Dim p = Process.Start(New ProcessStartInfo("mono", """" & New Uri(Assembly.GetExecutingAssembly().CodeBase).LocalPath & """ """ & Pad & """ " & klik) With {.UseShellExecute = False})
-        Return p.WaitForExit(60000)
+        If p.WaitForExit(60000) Then Return True
+        p.Kill()
+        Return False
     End Function
 
     Public Function KindBerichten() As String

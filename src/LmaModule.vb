@@ -89,8 +89,8 @@ Public Module LmaModule
         Dim pdfProvider As New C1.C1Preview.Export.PdfExportProvider
         Dim pdfName As String = GetPdfFileName(salarisSpec)
         Try
-            Dim return1 = GetPopulatedC1PrintDocument(salarisSpec)
-            return1.Export(memoryStream, pdfProvider)
+            Dim printDocument = GetPopulatedC1PrintDocument(salarisSpec)
+            printDocument.Export(memoryStream, pdfProvider)
             Dim pdfBytes As Byte() = memoryStream.ToArray
             Dim fileContent As New ByteArrayContent(pdfBytes)
             formContent.Add(fileContent, "file", pdfName)

@@ -17,14 +17,14 @@ Partial Public Class frm_HoofdMenu
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub GetSchermInstellingen()
-        Dim string1 As String = LogiSal.GeneralFunctions.instellingen.StartSchermInstelling
+        Dim schermInstelling As String = LogiSal.GeneralFunctions.instellingen.StartSchermInstelling
         Try
 
             Me.WindowState = FormWindowState.Normal
             ' The stored string has the form "SM=1/SH=600/SB=800/ST=10/SL=20/"; character index 3
             ' is the SM flag, and "1" means the form opens maximized and the stored size and
             ' position are ignored.
-            If string1.Substring(3, 1) = "1" Then
+            If schermInstelling.Substring(3, 1) = "1" Then
                 Fase = 5
                 Me.WindowState = FormWindowState.Maximized
             Else
@@ -41,9 +41,9 @@ Partial Public Class frm_HoofdMenu
                 ' of the first value character. Example: in "SM=0/SH=600/...", "/SH=" is at 5, so
                 ' start is 8; the next "/" is at 12, and the length is 12 - 8 - 1 = 3, which reads
                 ' "600".
-                start = InStr(string1, "/SH=") + 3
-                eindig = InStr(start + 1, string1, "/")
-                tekst = string1.Substring(start, eindig - start - 1)
+                start = InStr(schermInstelling, "/SH=") + 3
+                eindig = InStr(start + 1, schermInstelling, "/")
+                tekst = schermInstelling.Substring(start, eindig - start - 1)
                 If InStr(tekst, "-") > 0 Then
                     SchermHoogte = 0
                 Else
@@ -51,9 +51,9 @@ Partial Public Class frm_HoofdMenu
                 End If
 
                 Fase = 20
-                start = InStr(string1, "/SB=") + 3
-                eindig = InStr(start + 1, string1, "/")
-                tekst = string1.Substring(start, eindig - start - 1)
+                start = InStr(schermInstelling, "/SB=") + 3
+                eindig = InStr(start + 1, schermInstelling, "/")
+                tekst = schermInstelling.Substring(start, eindig - start - 1)
                 ' Minus signs are removed before the check, so a negative stored width is read as
                 ' its positive value.
                 tekst = tekst.Replace("-", "")
@@ -79,15 +79,15 @@ Partial Public Class frm_HoofdMenu
                 End If
 
                 Fase = 30
-                start = InStr(string1, "/ST=") + 3
-                eindig = InStr(start + 1, string1, "/")
-                schermTop = ConvertToInt32(string1.Substring(start, eindig - start - 1))
+                start = InStr(schermInstelling, "/ST=") + 3
+                eindig = InStr(start + 1, schermInstelling, "/")
+                schermTop = ConvertToInt32(schermInstelling.Substring(start, eindig - start - 1))
                 Me.Top = schermTop
 
                 Fase = 40
-                start = InStr(string1, "/SL=") + 3
-                eindig = InStr(start + 1, string1, "/")
-                schermLeft = ConvertToInt32(string1.Substring(start, eindig - start - 1))
+                start = InStr(schermInstelling, "/SL=") + 3
+                eindig = InStr(start + 1, schermInstelling, "/")
+                schermLeft = ConvertToInt32(schermInstelling.Substring(start, eindig - start - 1))
                 Me.Left = schermLeft
             End If
 
@@ -101,7 +101,7 @@ Partial Public Class frm_HoofdMenu
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SetSchermInstellingen()
-        Dim String1 As String
+        Dim schermInstelling As String
 
         Try
             Fase = 0
@@ -110,23 +110,23 @@ Partial Public Class frm_HoofdMenu
             If Me.WindowState = FormWindowState.Minimized Then
                 Exit Sub
             End If
-            String1 = "SM="
+            schermInstelling = "SM="
             Fase = 5
             If Me.WindowState = FormWindowState.Maximized Then
-                String1 = String1 & "1"
+                schermInstelling = schermInstelling & "1"
             Else
-                String1 = String1 & "0"
+                schermInstelling = schermInstelling & "0"
             End If
 
             Fase = 7
-            String1 = String1 & "/SH=" & Me.Height.ToString()
-            String1 = String1 & "/SB=" & Me.Width.ToString()
-            String1 = String1 & "/ST=" & Me.Top.ToString()
-            String1 = String1 & "/SL=" & Me.Left.ToString()
-            String1 = String1 & "/"
+            schermInstelling = schermInstelling & "/SH=" & Me.Height.ToString()
+            schermInstelling = schermInstelling & "/SB=" & Me.Width.ToString()
+            schermInstelling = schermInstelling & "/ST=" & Me.Top.ToString()
+            schermInstelling = schermInstelling & "/SL=" & Me.Left.ToString()
+            schermInstelling = schermInstelling & "/"
 
             ' The settings file is written only when the string differs from the one already held.
-            If instellingen.StartSchermInstelling <> String1 Then
+            If instellingen.StartSchermInstelling <> schermInstelling Then
 
                 Fase = 9
                 ErBnaam = ""
@@ -138,11 +138,11 @@ Partial Public Class frm_HoofdMenu
                 Else
                     instellingen.ReadFile()
                 End If
-                instellingen.StartSchermInstelling = String1
+                instellingen.StartSchermInstelling = schermInstelling
 
                 Pause(1)
                 If instellingen.multiUser = "199959" Then
-                    gebruiker.startschermInstelling = String1
+                    gebruiker.startschermInstelling = schermInstelling
                 End If
                 instellingen.WriteFile(gebruiker)
             End If
@@ -167,23 +167,23 @@ Partial Public Class frm_HoofdMenu
             Fase = 863
             ErBnaam = ""
 
-            Dim returnTo As New frm_LijstGebruikers()
+            Dim dialoog As New frm_LijstGebruikers()
             Dim newtop As Integer = Me.Top + 40
             ' The dialog opens 40 pixels below and 20 to the right of the main menu, unless it
             ' would then pass the bottom of the primary screen; in that case its own StartPosition
             ' is used.
-            If newtop + returnTo.Height > My.Computer.Screen.Bounds.Height Then
+            If newtop + dialoog.Height > My.Computer.Screen.Bounds.Height Then
                 newtop = 0
             End If
             Dim newleft As Integer = Me.Left + 20
             If newtop = 0 Then
             Else
-                returnTo.StartPosition = FormStartPosition.Manual
-                returnTo.Top = newtop
-                returnTo.Left = newleft
+                dialoog.StartPosition = FormStartPosition.Manual
+                dialoog.Top = newtop
+                dialoog.Left = newleft
             End If
-            returnTo.ShowDialog()
-            returnTo.Dispose()
+            dialoog.ShowDialog()
+            dialoog.Dispose()
 
         Catch ex As Exception
             ErModule = "LS_LogiSalStart - frm_HoofdMenu - GebruikersToolStripMenuItem_Click"
@@ -395,20 +395,20 @@ Partial Public Class frm_HoofdMenu
         Try
             Fase = 702
             ErBnaam = ""
-            Dim returnTo As New frm_About()
+            Dim dialoog As New frm_About()
             Dim newtop As Integer = Me.Top + 40
-            If newtop + returnTo.Height > My.Computer.Screen.Bounds.Height Then
+            If newtop + dialoog.Height > My.Computer.Screen.Bounds.Height Then
                 newtop = 0
             End If
             Dim newleft As Integer = Me.Left + 20
             If newtop = 0 Then
             Else
-                returnTo.StartPosition = FormStartPosition.Manual
-                returnTo.Top = newtop
-                returnTo.Left = newleft
+                dialoog.StartPosition = FormStartPosition.Manual
+                dialoog.Top = newtop
+                dialoog.Left = newleft
             End If
-            returnTo.ShowDialog()
-            returnTo.Dispose()
+            dialoog.ShowDialog()
+            dialoog.Dispose()
         Catch ex As Exception
             ErModule = "LS_LogiSalStart - frm_HoofdMenu - VersieEnInformatieToolStripMenuItem_Click"
             ErPres()
@@ -563,20 +563,20 @@ Partial Public Class frm_HoofdMenu
         Try
             Fase = 0
             ErBnaam = ""
-            Dim returnTo As New frm_LicentieGegevens()
+            Dim dialoog As New frm_LicentieGegevens()
             Dim newtop As Integer = Me.Top + 40
-            If newtop + returnTo.Height > My.Computer.Screen.Bounds.Height Then
+            If newtop + dialoog.Height > My.Computer.Screen.Bounds.Height Then
                 newtop = 0
             End If
             Dim newleft As Integer = Me.Left + 20
             If newtop = 0 Then
             Else
-                returnTo.StartPosition = FormStartPosition.Manual
-                returnTo.Top = newtop
-                returnTo.Left = newleft
+                dialoog.StartPosition = FormStartPosition.Manual
+                dialoog.Top = newtop
+                dialoog.Left = newleft
             End If
-            returnTo.ShowDialog()
-            returnTo.Dispose()
+            dialoog.ShowDialog()
+            dialoog.Dispose()
         Catch ex As Exception
             ErModule = "LS_LogiSalStart - frm_HoofdMenu - GegevensLicentiehouderToolStripMenuItem_Click"
             ErPres()

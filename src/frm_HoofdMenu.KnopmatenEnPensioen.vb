@@ -119,11 +119,11 @@ Partial Public Class frm_HoofdMenu
 
                 ' The images follow the smaller of the two sizes, so a wide but low button still
                 ' gets small images. For example, 90 and 70 give 70, which selects the 50 set.
-                Dim IcoonHogerBreder As Integer = IconenBreedte
-                If IconenHoogte < IconenBreedte Then IcoonHogerBreder = IconenHoogte
+                Dim KleinsteIcoonMaat As Integer = IconenBreedte
+                If IconenHoogte < IconenBreedte Then KleinsteIcoonMaat = IconenHoogte
 
                 ' Below 65 the 37 set is used, 65 to 84 the 50 set, and 85 and up the 76 set.
-                If IcoonHogerBreder < 65 Then
+                If KleinsteIcoonMaat < 65 Then
                     ' Kleine plaatjes
                     btnBereken.Image = My.Resources.Plussen37
                     BtnPrintenSlips.Image = My.Resources.Printer37
@@ -137,7 +137,7 @@ Partial Public Class frm_HoofdMenu
                     btnVerwijder.Image = My.Resources.Verwijder37
                     btnHelp.Image = My.Resources.Help37
                     btnExit.Image = My.Resources.Einde37
-                ElseIf IcoonHogerBreder < 85 Then
+                ElseIf KleinsteIcoonMaat < 85 Then
                     ' Middele plaatjes
                     btnBereken.Image = My.Resources.Plussen50
                     BtnPrintenSlips.Image = My.Resources.Printer50
@@ -151,7 +151,7 @@ Partial Public Class frm_HoofdMenu
                     btnVerwijder.Image = My.Resources.Verwijder50
                     btnHelp.Image = My.Resources.Help50
                     btnExit.Image = My.Resources.Einde50
-                ElseIf IcoonHogerBreder >= 85 Then
+                ElseIf KleinsteIcoonMaat >= 85 Then
                     btnBereken.Image = My.Resources.Plussen76
                     BtnPrintenSlips.Image = My.Resources.Printer76
                     btnBetalen.Image = My.Resources.Euro76

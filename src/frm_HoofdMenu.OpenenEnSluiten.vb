@@ -129,20 +129,20 @@ Partial Public Class frm_HoofdMenu
             If instellingen.printerNaam = "NIEUW" Then
                 Fase = 3421
                 Fase = 3422
-                Dim printersel As New frm_Knoppen()
+                Dim bk As New frm_Knoppen()
                 Dim y As Integer = Me.Top + 40
                 ' If the dialog would extend past the bottom of the screen, y becomes 0 and the
                 ' dialog keeps its default start position.
-                If y + printersel.Height > My.Computer.Screen.Bounds.Height Then y = 0
+                If y + bk.Height > My.Computer.Screen.Bounds.Height Then y = 0
                 Dim x As Integer = Me.Left + 20
                 If y <> 0 Then
-                    printersel.StartPosition = FormStartPosition.Manual
-                    printersel.Top = y
-                    printersel.Left = x
+                    bk.StartPosition = FormStartPosition.Manual
+                    bk.Top = y
+                    bk.Left = x
                 End If
 
                 Fase = 3423
-                printersel.ShowDialog()
+                bk.ShowDialog()
                 Fase = 3424
                 ' The size is captured before the buttons are rebuilt and put back afterwards, so
                 ' the window keeps the size it had.
